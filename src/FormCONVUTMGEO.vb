@@ -680,7 +680,7 @@ Partial Public Class FormCONVUTMGEO
         LONDEC = (LONG_G + LONM / 60 + LONS / 3600) * SINALLON
 
         ' meridiano central
-        KP = Fix(LONDEC / 6) * 6 + 3
+        KP = Int(LONDEC / 6) * 6 + 3
         KS = Fix(KP / 6) + 31
         NH37 = KP
         NMC37 = Fix(NH37 / 6) + 31

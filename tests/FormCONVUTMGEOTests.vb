@@ -101,6 +101,18 @@ Public Class FormCONVUTMGEOTests
     End Sub
 
     <Fact>
+    Public Sub UtmToGeographicReportsTheConvergenceAndScaleFactorOfTheZoneMeridian()
+        Using form = ShownUtmToGeographic(3, "39", "S", "575819.517", "9442707.661")
+            Assert.Contains("Convergência Meridiana = -0°3'36.384"" " & vbCrLf, form.RTCONV.Text)
+            Assert.Contains("Fator de Escala K = 0.99967068" & vbCrLf, form.RTCONV.Text)
+        End Using
+        Using form = ShownUtmToGeographic(2, "45", "N", "420000", "1100000")
+            Assert.Contains("Convergência Meridiana = -0°7'33.993"" " & vbCrLf, form.RTCONV.Text)
+            Assert.Contains("Fator de Escala K = 0.99967868" & vbCrLf, form.RTCONV.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheConversionTypeSwitchesTheInputs()
         Using form = ShownForm()
             form.ComboBox1.SelectedIndex = 1
