@@ -817,13 +817,13 @@ Partial Public Class FormCONVUTMGEO
 
     End Sub
 
-    Private Sub TXTUTMX_BeforeUpdate(ByVal Cancel As Boolean)
+    Private Sub TXTUTMX_BeforeUpdate(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTUTMX.Validating
 
         TXTUTMX.Text = Format(Val(TXTUTMX.Text), "0.000")
 
     End Sub
 
-    Private Sub TXTUTMY_BeforeUpdate(ByVal Cancel As Boolean)
+    Private Sub TXTUTMY_BeforeUpdate(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TXTUTMY.Validating
 
         TXTUTMY.Text = Format(Val(TXTUTMY.Text), "0.000")
 

@@ -154,6 +154,18 @@ Public Class FormCONVUTMGEOTests
     End Sub
 
     <Fact>
+    Public Sub ValidatingFormatsTheUtmBoxes()
+        Using form = ShownForm()
+            form.ComboBox1.SelectedIndex = 1
+            form.TXTUTMX.Text = "575819.5"
+            form.TXTUTMY.Text = "abc"
+            form.ValidateChildren()
+            Assert.Equal("575819.500", form.TXTUTMX.Text)
+            Assert.Equal("0.000", form.TXTUTMY.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SairClosesTheForm()
         Dim form = ShownForm()
         form.CMDSAIR.PerformClick()
