@@ -161,7 +161,7 @@ Partial Public Class FormCONVUTMGEO
         If XNS = "N" Then NS = 1
         If XNS = "S" Then NS = -1
 
-        RTCONV.Text = Chr(13)
+        RTCONV.Text = ""
 
         ' A datum index outside 0..3 leaves both axes at 0, so the ratio below is 0/0 and every
         ' result is NaN.

@@ -92,6 +92,7 @@ Public Class FormCONVUTMGEOTests
     Public Sub UtmToGeographic()
         Using form = ShownUtmToGeographic(3, "39", "S", "575819.517", "9442707.661")
             Assert.Equal("38 18 57.660 W / 5 2 29.430 S", Geographic(form))
+            Assert.StartsWith(vbCrLf & "UTM X ...... = 575819.517" & vbCrLf & "LONGITUDE = ", form.RTCONV.Text)
             Assert.Contains("-38.3160166666", form.RTCONV.Text)
             Assert.Contains("-5.0415083354", form.RTCONV.Text)
         End Using
