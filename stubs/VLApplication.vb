@@ -5,8 +5,8 @@
 <ProgId("VL.APPLICATION.16")>
 Public Class VLApplication
 
-    ' The drawing's symbols and their values; LISP symbols ignore case.
-    Private Shared ReadOnly Values As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+    ' The drawing's symbols and their values.
+    Private Shared ReadOnly Values As New Dictionary(Of String, Object)
 
     ' The LISP function that Item returned, or Nothing for the application itself.
     Private ReadOnly FunctionName As String
@@ -37,6 +37,7 @@ Public Class VLApplication
     Public Function funcall(ByVal ParamArray args() As Object) As Object
         Select Case FunctionName.ToLowerInvariant()
             Case "read"
+                ' LISP symbols ignore case: the reader writes them in capitals.
                 Return New Symbol(CStr(args(0)).ToUpperInvariant())
             Case "eval"
                 Dim value As Object = Nothing
