@@ -530,7 +530,7 @@ Partial Public Class FormCONVUTMGEO
         XI1 = Atan(TANPHICONF / Cos(DLRADIANOS))
         ETA1 = ASinH(Sin(DLRADIANOS) / Sqrt(TANPHICONF * TANPHICONF + Cos(DLRADIANOS) ^ 2))
         XI = XI1 + ALZ1 * Sin(2 * XI1) * Cosh(2 * ETA1) + ALZ2 * Sin(4 * XI1) * Cosh(4 * ETA1) + ALZ3 * Sin(6 * XI1) * Cosh(6 * ETA1) + ALZ4 * Sin(8 * XI1) * Cosh(8 * ETA1) + ALZ5 * Sin(10 * XI1) * Cosh(10 * ETA1) + ALZ6 * Sin(12 * XI1) * Cosh(12 * ETA1) + ALZ7 * Sin(14 * XI1) * Cosh(14 * ETA1)
-        ETA = ETA1 + ALZ1 * Cos(2 * XI1) * Sinh(2 * ETA1) + ALZ2 * Cos(4 * XI1) * Sinh(4 * ETA1) + ALZ3 * Cos(6 * XI1) * Sinh(6 * ETA1) + ALZ4 * Cos(8 * XI1) * Sinh(8 * ETA1) + ALZ5 * Cos(10 * XI1) * Sinh(10 * ETA1) + ALZ6 * Cos(12 * XI1) * Sinh(12 * ETA1) + ALZ6 * Cos(14 * XI1) * Sinh(14 * ETA1)
+        ETA = ETA1 + ALZ1 * Cos(2 * XI1) * Sinh(2 * ETA1) + ALZ2 * Cos(4 * XI1) * Sinh(4 * ETA1) + ALZ3 * Cos(6 * XI1) * Sinh(6 * ETA1) + ALZ4 * Cos(8 * XI1) * Sinh(8 * ETA1) + ALZ5 * Cos(10 * XI1) * Sinh(10 * ETA1) + ALZ6 * Cos(12 * XI1) * Sinh(12 * ETA1) + ALZ7 * Cos(14 * XI1) * Sinh(14 * ETA1)
 
         ' Scales to metres with k0·A. With A ≈ 6367449.146 m (WGS-84), η = 0.015711 gives about
         ' 100000 m, so UTME ≈ 600000.
@@ -911,7 +911,7 @@ Partial Public Class FormCONVUTMGEO
         If System.Math.Round(S2, 5) >= 60 Then
             S2 = 60 - System.Math.Round(S2, 5)
             MM = MM + 1
-            If MM + 1 >= 60 Then
+            If MM >= 60 Then
                 MM = MM - 60
                 G = G + 1
             End If
@@ -955,12 +955,11 @@ Partial Public Class FormCONVUTMGEO
     End Function
 
     ''' <summary>
-    ''' Uses ln((1/v+1)/(1/v−1))/2, which equals ln((1+v)/(1−v))/2 for nonzero v. At v = 0 both 1/v
-    ''' terms are infinite and the result is NaN, so a latitude or northing of exactly 0 turns the
-    ''' conformal steps into NaN. |v| must stay below 1.
+    ''' Uses ln((1+v)/(1−v))/2, which gives 0 at v = 0, so a latitude or northing of exactly 0 converts.
+    ''' |v| must stay below 1.
     ''' </summary>
     Function ATanH(ByVal value As Double) As Double
-        ATanH = (Math.Log((1 / value + 1) / (1 / value - 1))) / 2
+        ATanH = (Math.Log((1 + value) / (1 - value))) / 2
     End Function
     Function ASinH(ByVal value As Double) As Double
         ASinH = Math.Log(value + Math.Sqrt(value * value + 1))
