@@ -13,17 +13,17 @@ Module ModuleCONVUTMGEO
     Function GetLispVar(ByVal varname As String)
 
         Dim vla As Object
-        Dim vlt, Monitoring As Object
+        Dim vlt, varvalue As Object
 
         vla = CreateObject("VL.APPLICATION.16")
 
         vlt = vla.ActiveDocument.Functions
         ' read turns the name into a LISP symbol, and eval returns its value in the active
         ' drawing's LISP session.
-        Monitoring = vlt.Item("eval").funcall(vlt.Item("read").funcall(varname))
+        varvalue = vlt.Item("eval").funcall(vlt.Item("read").funcall(varname))
         vlt = Nothing
 
-        GetLispVar = Monitoring
+        GetLispVar = varvalue
     End Function
     Sub SetLispVar(ByVal varname As String, ByVal value As Object)
 
