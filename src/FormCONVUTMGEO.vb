@@ -365,8 +365,8 @@ Partial Public Class FormCONVUTMGEO
     Private Sub CALCULA_GEOUTM()
 
         Dim VLSINAL_LON, VLSINAL_LAT As Integer
-        Dim VLLOG, VLLAT, VLDELTAEZONA, VLDELTAZONA As Integer
-        Dim VLGMS_UTME, VLGMS_UTMN As Double
+        Dim VLLOG, VLLAT, VLLOM, VLLAM As Integer
+        Dim VLLOS, VLLAS As Double
         Dim VLLAT1, VLLON As Double
         Dim LATDEC, LONGDEC, VLLATABS, VLLONABS, LAT, LON, LAT_S, LON_W As Double
         Dim ZONE, MER_CENTRAL, CM, CMR, SINALX As Integer
@@ -394,20 +394,20 @@ Partial Public Class FormCONVUTMGEO
         VLLOG = CInt(TXTLOG.Text)        ' longitude em graus
         VLLOG = VLLOG * VLSINAL_LON
 
-        VLDELTAEZONA = CInt(TXTLOM.Text) ' longitude em minutos
-        VLGMS_UTME = Val(TXTLOS.Text)     ' longitude em segundos
+        VLLOM = CInt(TXTLOM.Text) ' longitude em minutos
+        VLLOS = Val(TXTLOS.Text)     ' longitude em segundos
 
         VLSINAL_LAT = 1
         If ComboBox6.Text = "S" Then VLSINAL_LAT = -1
         VLLAT = CInt(TXTLAG.Text)        ' latitude em graus
         VLLAT = VLLAT * VLSINAL_LAT
 
-        VLDELTAZONA = CInt(TXTLAM.Text)   ' latitude em minutos
-        VLGMS_UTMN = Val(TXTLAS.Text)    ' latitude em segundos
+        VLLAM = CInt(TXTLAM.Text)   ' latitude em minutos
+        VLLAS = Val(TXTLAS.Text)    ' latitude em segundos
 
         ' Example 5°2'29.43" S: −(5 + 2/60 + 29.43/3600) = −5.0415083.
-        VLLAT1 = (Abs(VLLAT) + ((VLDELTAZONA / 60) + (VLGMS_UTMN / 3600))) * VLSINAL_LAT ' latitude em graus decimais
-        VLLON = (Abs(VLLOG) + ((VLDELTAEZONA / 60) + (VLGMS_UTME / 3600))) * VLSINAL_LON ' longitude em graus decimais
+        VLLAT1 = (Abs(VLLAT) + ((VLLAM / 60) + (VLLAS / 3600))) * VLSINAL_LAT ' latitude em graus decimais
+        VLLON = (Abs(VLLOG) + ((VLLOM / 60) + (VLLOS / 3600))) * VLSINAL_LON ' longitude em graus decimais
 
         LATDEC = VLLAT1
         LONGDEC = VLLON
