@@ -134,7 +134,7 @@ Partial Public Class FormCONVUTMGEO
         ' Processo Iterativo usado para calcular a Latitude
 
         Dim ARADIUS, ARECFLAT As Double
-        Dim ECCEN, AESQ, ACENTMERIDIAN, aCENTFACT, CAFACT, AESQ2, AFALSEEAST As Double
+        Dim ECCEN, ACENTMERIDIAN, aCENTFACT, CAFACT, AFALSEEAST As Double
         Dim ALXY, ASC As Double
         Dim ALYSHW, ALYSHW2, ALYSHW3, ALYSHW4, ALYSHW5, ALYSHW6, ALYSHW7 As Double
         Dim ALY, ALX, ALY1, ALX1, ALYORIG, ALX0, AX1 As Double
@@ -186,14 +186,11 @@ Partial Public Class FormCONVUTMGEO
         End If
 
         ' First eccentricity e = √(1 − (b/a)²). For WGS-84, b/a ≈ 0.9966472 and e ≈ 0.0818192.
-        ' AESQ below holds the same value.
         ECCEN = Sqrt(1 - (ARECFLAT / ARADIUS) ^ 2) ' constantes geodesicas
 
-        AESQ = ECCEN
         ACENTMERIDIAN = 0
         aCENTFACT = 0.9996  ' constante da transverse mercator
         CAFACT = aCENTFACT
-        AESQ2 = (1 - Sqrt(1 - ECCEN * ECCEN)) / (1 + Sqrt(1 - ECCEN * ECCEN))  ' constante da transverse mercator
         AFALSEEAST = 500000   ' constante da transverse mercator
 
         ' Third flattening n = (a − b)/(a + b), about 0.0016792 for WGS-84. All series below are
@@ -242,34 +239,34 @@ Partial Public Class FormCONVUTMGEO
 
         ' Iteracao 2:
 
-        S2 = Sinh(AESQ * ATanH(AESQ * ALX2 / Sqrt(1 + ALX2 ^ 2)))
+        S2 = Sinh(ECCEN * ATanH(ECCEN * ALX2 / Sqrt(1 + ALX2 ^ 2)))
         ALY3 = ALX2 * Sqrt(1 + S2 ^ 2) - S2 * Sqrt(1 + ALX2 ^ 2) - ALYORIG
-        ASIG = (Sqrt((1 + S2 ^ 2) * (1 + ALX2 ^ 2)) - S2 * ALX2) * (1 - AESQ ^ 2) * Sqrt(1 + ALX2 ^ 2) / (1 + (1 - AESQ ^ 2) * ALX2 ^ 2)
+        ASIG = (Sqrt((1 + S2 ^ 2) * (1 + ALX2 ^ 2)) - S2 * ALX2) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX2 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX2 ^ 2)
         ALX3 = ALX2 - ALY3 / ASIG
 
-        S3 = Sinh(AESQ * ATanH(AESQ * ALX3 / Sqrt(1 + ALX3 ^ 2)))
+        S3 = Sinh(ECCEN * ATanH(ECCEN * ALX3 / Sqrt(1 + ALX3 ^ 2)))
         ALY4 = ALX3 * Sqrt(1 + S3 ^ 2) - S3 * Sqrt(1 + ALX3 ^ 2) - ALYORIG
-        SUP = (Sqrt((1 + S3 ^ 2) * (1 + ALX3 ^ 2)) - S3 * ALX3) * (1 - AESQ ^ 2) * Sqrt(1 + ALX3 ^ 2) / (1 + (1 - AESQ ^ 2) * ALX3 ^ 2)
+        SUP = (Sqrt((1 + S3 ^ 2) * (1 + ALX3 ^ 2)) - S3 * ALX3) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX3 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX3 ^ 2)
         ALX4 = ALX3 - ALY4 / SUP
 
-        S4 = Sinh(AESQ * ATanH(AESQ * ALX4 / Sqrt(1 + ALX4 ^ 2)))
+        S4 = Sinh(ECCEN * ATanH(ECCEN * ALX4 / Sqrt(1 + ALX4 ^ 2)))
         ALY5 = ALX4 * Sqrt(1 + S4 ^ 2) - S4 * Sqrt(1 + ALX4 ^ 2) - ALYORIG
-        SUP = (Sqrt((1 + S4 ^ 2) * (1 + ALX4 ^ 2)) - S4 * ALX4) * (1 - AESQ ^ 2) * Sqrt(1 + ALX4 ^ 2) / (1 + (1 - AESQ ^ 2) * ALX4 ^ 2)
+        SUP = (Sqrt((1 + S4 ^ 2) * (1 + ALX4 ^ 2)) - S4 * ALX4) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX4 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX4 ^ 2)
         ALX5 = ALX4 - ALY5 / SUP
 
-        S5 = Sinh(AESQ * ATanH(AESQ * ALX5 / Sqrt(1 + ALX5 ^ 2)))
+        S5 = Sinh(ECCEN * ATanH(ECCEN * ALX5 / Sqrt(1 + ALX5 ^ 2)))
         ALY6 = ALX5 * Sqrt(1 + S5 ^ 2) - S5 * Sqrt(1 + ALX5 ^ 2) - ALYORIG
-        SUP = (Sqrt((1 + S5 ^ 2) * (1 + ALX5 ^ 2)) - S5 * ALX5) * (1 - AESQ ^ 2) * Sqrt(1 + ALX5 ^ 2) / (1 + (1 - AESQ ^ 2) * ALX5 ^ 2)
+        SUP = (Sqrt((1 + S5 ^ 2) * (1 + ALX5 ^ 2)) - S5 * ALX5) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX5 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX5 ^ 2)
         ALX6 = ALX5 - ALY6 / SUP
 
-        S6 = Sinh(AESQ * ATanH(AESQ * ALX6 / Sqrt(1 + ALX6 ^ 2)))
+        S6 = Sinh(ECCEN * ATanH(ECCEN * ALX6 / Sqrt(1 + ALX6 ^ 2)))
         ALY7 = ALX6 * Sqrt(1 + S6 ^ 2) - S6 * Sqrt(1 + ALX6 ^ 2) - ALYORIG
-        SUP = (Sqrt((1 + S6 ^ 2) * (1 + ALX6 ^ 2)) - S6 * ALX6) * (1 - AESQ ^ 2) * Sqrt(1 + ALX6 ^ 2) / (1 + (1 - AESQ ^ 2) * ALX6 ^ 2)
+        SUP = (Sqrt((1 + S6 ^ 2) * (1 + ALX6 ^ 2)) - S6 * ALX6) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX6 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX6 ^ 2)
         ALX7 = ALX6 - ALY7 / SUP
 
-        S7 = Sinh(AESQ * ATanH(AESQ * ALX7 / Sqrt(1 + ALX7 ^ 2)))
+        S7 = Sinh(ECCEN * ATanH(ECCEN * ALX7 / Sqrt(1 + ALX7 ^ 2)))
         ALY8 = ALX7 * Sqrt(1 + S7 ^ 2) - S7 * Sqrt(1 + ALX7 ^ 2) - ALYORIG
-        SUP = (Sqrt((1 + S7 ^ 2) * (1 + ALX7 ^ 2)) - S7 * ALX7) * (1 - AESQ ^ 2) * Sqrt(1 + ALX7 ^ 2) / (1 + (1 - AESQ ^ 2) * ALX7 ^ 2)
+        SUP = (Sqrt((1 + S7 ^ 2) * (1 + ALX7 ^ 2)) - S7 * ALX7) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX7 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX7 ^ 2)
         ALX8 = ALX7 - ALY8 / SUP
 
         ' conversao de radianos para graus
@@ -372,7 +369,7 @@ Partial Public Class FormCONVUTMGEO
         Dim ZONE, MER_CENTRAL, CM, CMR, SINALX As Integer
         Dim DL, DLRAD As Double
         Dim ARADIUS, ARECFLAT, SEMIEIXOA, SEMIEIXOB As Double
-        Dim AFLAT, AFLAT2, AINVFLAT, ARMEDIO, aCENTFACT, AECCEN, AESQ As Double
+        Dim AFLAT, AFLAT2, AINVFLAT, ARMEDIO, aCENTFACT, AECCEN As Double
         Dim ALXY, AN, ASC, CAFACT, ASC2 As Double
         Dim ALXSHW, ALXSHW2, ALXSHW3, ALXSHW4, ALXSHW5, ALXSHW6, ALXSHW7, ALXSHW8, ALXSHW9, ALXSHW10 As Double
         Dim ALYSHW, ALYSHW2, ALYSHW3, ALYSHW4, ALYSHW5, ALYSHW6, ALYSHW7, ALYSHW8, ALYSHW9, ALYSHW10 As Double
@@ -471,7 +468,6 @@ Partial Public Class FormCONVUTMGEO
         ARMEDIO = (SEMIEIXOA * SEMIEIXOB) ^ 0.5
         aCENTFACT = 0.9996
         AECCEN = Sqrt(1 - (SEMIEIXOB / SEMIEIXOA) ^ 2)
-        AESQ = AECCEN
         ALXY = (SEMIEIXOA - SEMIEIXOB) / (SEMIEIXOA + SEMIEIXOB)
         AN = ALXY
         ASC = SEMIEIXOA / (1 + AN) * (1 + 1 / 4 * AN ^ 2 + 1 / 64 * AN ^ 4 + 1 / 256 * AN ^ 6 + 25 / 16384 * AN ^ 8 + 49 / 65536 * AN ^ 10)
@@ -518,10 +514,9 @@ Partial Public Class FormCONVUTMGEO
         DLRADIANOS = DLGRAUS * PI / 180
 
         ' latitude conforme
-        PHICONF1 = Atan(Sinh(ASinH(Tan(PHI)) - AESQ * ATanH(AESQ * Sin(PHI))))
+        PHICONF1 = Atan(Sinh(ASinH(Tan(PHI)) - AECCEN * ATanH(AECCEN * Sin(PHI))))
         ' Conformal latitude from τ = tan φ: τ' = τ√(1+σ²) − σ√(1+τ²), where τ/√(1+τ²) is sin φ.
-        ' AESQ holds the same value as AECCEN.
-        SIGMA = Sinh(AESQ * ATanH(AESQ * Tan(PHI) / Sqrt(1 + Tan(PHI) ^ 2)))
+        SIGMA = Sinh(AECCEN * ATanH(AECCEN * Tan(PHI) / Sqrt(1 + Tan(PHI) ^ 2)))
         PHICONF = Atan(Tan(PHI) * Sqrt(1 + SIGMA * SIGMA) - SIGMA * Sqrt(1 + Tan(PHI) ^ 2))
         TANPHI = Tan(PHI)
         TANPHICONF = Tan(PHICONF)
