@@ -141,7 +141,7 @@ Partial Public Class FormCONVUTMGEO
         Dim S1, S2, S3, S4, S5, S6, S7 As Double
         Dim ALY2, ALY3, ALY4, ALY5, ALY6, ALY7, ALY8 As Double
         Dim ALX2, ALX3, ALX4, ALX5, ALX6, ALX7, ALX8 As Double
-        Dim ASIG, SUP As Double
+        Dim ASIG As Double
         Dim phi1, PHI2, PHI3, PHI4, PHI5, PHI6, PHI7, PHI8 As Double
         Dim LATABS, Latitude2, deltaLongDeg, Longitude2, dLongitude As Double
         Dim IntLat2, MinLat2, IntLon2, MinLon2 As Integer
@@ -246,28 +246,28 @@ Partial Public Class FormCONVUTMGEO
 
         S3 = Sinh(ECCEN * ATanH(ECCEN * ALX3 / Sqrt(1 + ALX3 ^ 2)))
         ALY4 = ALX3 * Sqrt(1 + S3 ^ 2) - S3 * Sqrt(1 + ALX3 ^ 2) - ALYORIG
-        SUP = (Sqrt((1 + S3 ^ 2) * (1 + ALX3 ^ 2)) - S3 * ALX3) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX3 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX3 ^ 2)
-        ALX4 = ALX3 - ALY4 / SUP
+        ASIG = (Sqrt((1 + S3 ^ 2) * (1 + ALX3 ^ 2)) - S3 * ALX3) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX3 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX3 ^ 2)
+        ALX4 = ALX3 - ALY4 / ASIG
 
         S4 = Sinh(ECCEN * ATanH(ECCEN * ALX4 / Sqrt(1 + ALX4 ^ 2)))
         ALY5 = ALX4 * Sqrt(1 + S4 ^ 2) - S4 * Sqrt(1 + ALX4 ^ 2) - ALYORIG
-        SUP = (Sqrt((1 + S4 ^ 2) * (1 + ALX4 ^ 2)) - S4 * ALX4) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX4 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX4 ^ 2)
-        ALX5 = ALX4 - ALY5 / SUP
+        ASIG = (Sqrt((1 + S4 ^ 2) * (1 + ALX4 ^ 2)) - S4 * ALX4) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX4 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX4 ^ 2)
+        ALX5 = ALX4 - ALY5 / ASIG
 
         S5 = Sinh(ECCEN * ATanH(ECCEN * ALX5 / Sqrt(1 + ALX5 ^ 2)))
         ALY6 = ALX5 * Sqrt(1 + S5 ^ 2) - S5 * Sqrt(1 + ALX5 ^ 2) - ALYORIG
-        SUP = (Sqrt((1 + S5 ^ 2) * (1 + ALX5 ^ 2)) - S5 * ALX5) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX5 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX5 ^ 2)
-        ALX6 = ALX5 - ALY6 / SUP
+        ASIG = (Sqrt((1 + S5 ^ 2) * (1 + ALX5 ^ 2)) - S5 * ALX5) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX5 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX5 ^ 2)
+        ALX6 = ALX5 - ALY6 / ASIG
 
         S6 = Sinh(ECCEN * ATanH(ECCEN * ALX6 / Sqrt(1 + ALX6 ^ 2)))
         ALY7 = ALX6 * Sqrt(1 + S6 ^ 2) - S6 * Sqrt(1 + ALX6 ^ 2) - ALYORIG
-        SUP = (Sqrt((1 + S6 ^ 2) * (1 + ALX6 ^ 2)) - S6 * ALX6) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX6 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX6 ^ 2)
-        ALX7 = ALX6 - ALY7 / SUP
+        ASIG = (Sqrt((1 + S6 ^ 2) * (1 + ALX6 ^ 2)) - S6 * ALX6) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX6 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX6 ^ 2)
+        ALX7 = ALX6 - ALY7 / ASIG
 
         S7 = Sinh(ECCEN * ATanH(ECCEN * ALX7 / Sqrt(1 + ALX7 ^ 2)))
         ALY8 = ALX7 * Sqrt(1 + S7 ^ 2) - S7 * Sqrt(1 + ALX7 ^ 2) - ALYORIG
-        SUP = (Sqrt((1 + S7 ^ 2) * (1 + ALX7 ^ 2)) - S7 * ALX7) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX7 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX7 ^ 2)
-        ALX8 = ALX7 - ALY8 / SUP
+        ASIG = (Sqrt((1 + S7 ^ 2) * (1 + ALX7 ^ 2)) - S7 * ALX7) * (1 - ECCEN ^ 2) * Sqrt(1 + ALX7 ^ 2) / (1 + (1 - ECCEN ^ 2) * ALX7 ^ 2)
+        ALX8 = ALX7 - ALY8 / ASIG
 
         ' conversao de radianos para graus
 
