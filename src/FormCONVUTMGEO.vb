@@ -134,26 +134,23 @@ Partial Public Class FormCONVUTMGEO
         ' Processo Iterativo usado para calcular a Latitude
 
         Dim ARADIUS, ARECFLAT As Double
-        Dim ECCEN, ACENTMERIDIAN, aCENTFACT, CAFACT, AFALSEEAST As Double
-        Dim ALXY, ASC As Double
+        Dim ECCEN, aCENTFACT, AFALSEEAST As Double
+        Dim AN, ASC As Double
         Dim ALYSHW, ALYSHW2, ALYSHW3, ALYSHW4, ALYSHW5, ALYSHW6, ALYSHW7 As Double
         Dim ALY, ALX, ALY1, ALX1, ALYORIG, ALX0, AX1 As Double
         Dim S1, S2, S3, S4, S5, S6, S7 As Double
         Dim ALY2, ALY3, ALY4, ALY5, ALY6, ALY7, ALY8 As Double
         Dim ALX2, ALX3, ALX4, ALX5, ALX6, ALX7, ALX8 As Double
         Dim ASIG As Double
-        Dim phi1, PHI2, PHI3, PHI4, PHI5, PHI6, PHI7, PHI8 As Double
+        Dim PHI2, PHI3, PHI4, PHI5, PHI6, PHI7, PHI8 As Double
         Dim LATABS, Latitude2, deltaLongDeg, Longitude2, dLongitude As Double
         Dim IntLat2, MinLat2, IntLon2, MinLon2 As Integer
         Dim SegLat2, SegLon2 As Double
         Dim Latitude2GMS, Longitude2GMS As String
         Dim CMVal As Double
-        Dim UTME1, UTMN1 As Double
         Dim MC As Integer
         Dim NS As Integer
 
-        UTME1 = XUTME
-        UTMN1 = XUTMN
         MC = XMC
 
         If XEW = "W" Then MC = MC * -1
@@ -188,34 +185,32 @@ Partial Public Class FormCONVUTMGEO
         ' First eccentricity e = √(1 − (b/a)²). For WGS-84, b/a ≈ 0.9966472 and e ≈ 0.0818192.
         ECCEN = Sqrt(1 - (ARECFLAT / ARADIUS) ^ 2) ' constantes geodesicas
 
-        ACENTMERIDIAN = 0
         aCENTFACT = 0.9996  ' constante da transverse mercator
-        CAFACT = aCENTFACT
         AFALSEEAST = 500000   ' constante da transverse mercator
 
         ' Third flattening n = (a − b)/(a + b), about 0.0016792 for WGS-84. All series below are
         ' in powers of n.
-        ALXY = (ARADIUS - ARECFLAT) / (ARADIUS + ARECFLAT)
+        AN = (ARADIUS - ARECFLAT) / (ARADIUS + ARECFLAT)
         ' Rectifying radius A = a/(1+n)·(1 + n²/4 + n⁴/64 + …), about 6367449.146 m for WGS-84.
         ' k0·A converts between metres and the normalised ξ, η.
-        ASC = ARADIUS / (1 + ALXY) * (1 + 1 / 4 * ALXY ^ 2 + 1 / 64 * ALXY ^ 4 + 1 / 256 * ALXY ^ 6 + 25 / 16384 * ALXY ^ 8 + 49 / 65536 * ALXY ^ 10)
-        ALYSHW = 1 / 2 * ALXY - 2 / 3 * ALXY ^ 2 + 37 / 96 * ALXY ^ 3 - 1 / 360 * ALXY ^ 4 - 81 / 512 * ALXY ^ 5 + 96199 / 604800 * ALXY ^ 6 - 5406467 / 38707200 * ALXY ^ 7 + 7944359 / 67737600 * ALXY ^ 8 - 0.07564682993845204 * ALXY ^ 9 + 0.031220110524583594 * ALXY ^ 10
-        ALYSHW2 = 0.020833333333333332 * ALXY ^ 2 + 0.06666666666666667 * ALXY ^ 3 - 0.3034722222222222 * ALXY ^ 4 + 0.4380952380952381 * ALXY ^ 5 - 0.2890188388723545 * ALXY ^ 6 + 0.04285796957671958 * ALXY ^ 7 + 0.07104472954787625 * ALXY ^ 8 - 0.0825257127682723 * ALXY ^ 9 + 0.10655334542825998 * ALXY ^ 10
-        ALYSHW3 = 0.035416666666666666 * ALXY ^ 3 - 0.04404761904761905 * ALXY ^ 4 - 0.046651785714285715 * ALXY ^ 5 + 0.06138668430335097 * ALXY ^ 6 + 0.15952069210207231 * ALXY ^ 7 - 0.3639893916847042 * ALXY ^ 8 + 0.26628241074442655 * ALXY ^ 9 - 0.04074740799829801 * ALXY ^ 10
-        ALYSHW4 = 0.02726314484126984 * ALXY ^ 4 - 0.021825396825396824 * ALXY ^ 5 - 0.11439745921516754 * ALXY ^ 6 + 0.1869933461600128 * ALXY ^ 7 + 0.042295589017865495 * ALXY ^ 8 - 0.24099671496199274 * ALXY ^ 9 - 0.017036401873367607 * ALXY ^ 10
-        ALYSHW5 = 0.02841641865079365 * ALXY ^ 5 - 0.027268468414301746 * ALXY ^ 6 - 0.1253518412047058 * ALXY ^ 7 + 0.1838313515830877 * ALXY ^ 8 + 0.20204924280973116 * ALXY ^ 9 - 0.5153270518502853 * ALXY ^ 10
-        ALYSHW6 = 0.03233083094085698 * ALXY ^ 6 - 0.031533210231126894 * ALXY ^ 7 - 0.17070029912733595 * ALXY ^ 8 + 0.2501531511367821 * ALXY ^ 9 + 0.3279611048084538 * ALXY ^ 10
-        ALYSHW7 = 0.03973552796306703 * ALXY ^ 7 - 0.03993272440972094 * ALXY ^ 8 - 0.23917275861375797 * ALXY ^ 9 + 0.34215442318796035 * ALXY ^ 10
+        ASC = ARADIUS / (1 + AN) * (1 + 1 / 4 * AN ^ 2 + 1 / 64 * AN ^ 4 + 1 / 256 * AN ^ 6 + 25 / 16384 * AN ^ 8 + 49 / 65536 * AN ^ 10)
+        ALYSHW = 1 / 2 * AN - 2 / 3 * AN ^ 2 + 37 / 96 * AN ^ 3 - 1 / 360 * AN ^ 4 - 81 / 512 * AN ^ 5 + 96199 / 604800 * AN ^ 6 - 5406467 / 38707200 * AN ^ 7 + 7944359 / 67737600 * AN ^ 8 - 0.07564682993845204 * AN ^ 9 + 0.031220110524583594 * AN ^ 10
+        ALYSHW2 = 0.020833333333333332 * AN ^ 2 + 0.06666666666666667 * AN ^ 3 - 0.3034722222222222 * AN ^ 4 + 0.4380952380952381 * AN ^ 5 - 0.2890188388723545 * AN ^ 6 + 0.04285796957671958 * AN ^ 7 + 0.07104472954787625 * AN ^ 8 - 0.0825257127682723 * AN ^ 9 + 0.10655334542825998 * AN ^ 10
+        ALYSHW3 = 0.035416666666666666 * AN ^ 3 - 0.04404761904761905 * AN ^ 4 - 0.046651785714285715 * AN ^ 5 + 0.06138668430335097 * AN ^ 6 + 0.15952069210207231 * AN ^ 7 - 0.3639893916847042 * AN ^ 8 + 0.26628241074442655 * AN ^ 9 - 0.04074740799829801 * AN ^ 10
+        ALYSHW4 = 0.02726314484126984 * AN ^ 4 - 0.021825396825396824 * AN ^ 5 - 0.11439745921516754 * AN ^ 6 + 0.1869933461600128 * AN ^ 7 + 0.042295589017865495 * AN ^ 8 - 0.24099671496199274 * AN ^ 9 - 0.017036401873367607 * AN ^ 10
+        ALYSHW5 = 0.02841641865079365 * AN ^ 5 - 0.027268468414301746 * AN ^ 6 - 0.1253518412047058 * AN ^ 7 + 0.1838313515830877 * AN ^ 8 + 0.20204924280973116 * AN ^ 9 - 0.5153270518502853 * AN ^ 10
+        ALYSHW6 = 0.03233083094085698 * AN ^ 6 - 0.031533210231126894 * AN ^ 7 - 0.17070029912733595 * AN ^ 8 + 0.2501531511367821 * AN ^ 9 + 0.3279611048084538 * AN ^ 10
+        ALYSHW7 = 0.03973552796306703 * AN ^ 7 - 0.03993272440972094 * AN ^ 8 - 0.23917275861375797 * AN ^ 9 + 0.34215442318796035 * AN ^ 10
 
         ' Any NS other than 1 takes the southern branch. That includes 0, when XNS is neither "N"
         ' nor "S".
         If NS = 1 Then
-            ALY = UTMN1 / (CAFACT * ASC)
+            ALY = XUTMN / (aCENTFACT * ASC)
         Else
-            ALY = (10000000 - UTMN1) / (CAFACT * ASC)
+            ALY = (10000000 - XUTMN) / (aCENTFACT * ASC)
         End If
         ' Example: easting 600000 gives 100000 / (0.9996 × 6367449.146) ≈ 0.015711.
-        ALX = (UTME1 - AFALSEEAST) / (CAFACT * ASC)
+        ALX = (XUTME - AFALSEEAST) / (aCENTFACT * ASC)
 
         ALY1 = ALY - (ALYSHW * Sin(2 * ALY) * Cosh(2 * ALX) + ALYSHW2 * Sin(4 * ALY) * Cosh(4 * ALX) + ALYSHW3 * Sin(6 * ALY) * Cosh(6 * ALX) + ALYSHW4 * Sin(8 * ALY) * Cosh(8 * ALX) + ALYSHW5 * Sin(10 * ALY) * Cosh(10 * ALX) + ALYSHW6 * Sin(12 * ALY) * Cosh(12 * ALX) + ALYSHW7 * Sin(14 * ALY) * Cosh(14 * ALX))
         ALX1 = ALX - (ALYSHW * Cos(2 * ALY) * Sinh(2 * ALX) + ALYSHW2 * Cos(4 * ALY) * Sinh(4 * ALX) + ALYSHW3 * Cos(6 * ALY) * Sinh(6 * ALX) + ALYSHW4 * Cos(8 * ALY) * Sinh(8 * ALX) + ALYSHW5 * Cos(10 * ALY) * Sinh(10 * ALX) + ALYSHW6 * Cos(12 * ALY) * Sinh(12 * ALX) + ALYSHW7 * Cos(14 * ALY) * Sinh(14 * ALX))
@@ -271,7 +266,7 @@ Partial Public Class FormCONVUTMGEO
 
         ' conversao de radianos para graus
 
-        phi1 = ALX0 * 180 / PI
+        deltaLongDeg = ALX0 * 180 / PI
         PHI2 = Atan(ALX2) * 180 / PI
         PHI3 = Atan(ALX3) * 180 / PI
         PHI4 = Atan(ALX4) * 180 / PI
@@ -287,7 +282,6 @@ Partial Public Class FormCONVUTMGEO
         Else
             Latitude2 = LATABS * -1
         End If
-        deltaLongDeg = phi1
         ' Δλ is negative west of the meridian. Example: MC −45 and Δλ −1.5° give −46.5.
         Longitude2 = MC + deltaLongDeg
         dLongitude = Abs(deltaLongDeg)
