@@ -359,16 +359,15 @@ Partial Public Class FormCONVUTMGEO
         Dim VLLOG, VLLAT, VLLOM, VLLAM As Integer
         Dim VLLOS, VLLAS As Double
         Dim VLLAT1, VLLON As Double
-        Dim LATDEC, LONGDEC, VLLATABS, VLLONABS, LAT, LON, LAT_S, LON_W As Double
-        Dim ZONE, MER_CENTRAL, CM, CMR, SINALX As Integer
+        Dim VLLATABS, VLLONABS, LON As Double
+        Dim ZONE, MER_CENTRAL, SINALX As Integer
         Dim DL, DLRAD As Double
         Dim ARADIUS, ARECFLAT, SEMIEIXOA, SEMIEIXOB As Double
-        Dim AFLAT, AFLAT2, AINVFLAT, ARMEDIO, aCENTFACT, AECCEN As Double
-        Dim ALXY, AN, ASC, CAFACT, ASC2 As Double
+        Dim AFLAT, AINVFLAT, ARMEDIO, aCENTFACT, AECCEN As Double
+        Dim AN, ASC As Double
         Dim ALXSHW, ALXSHW2, ALXSHW3, ALXSHW4, ALXSHW5, ALXSHW6, ALXSHW7, ALXSHW8, ALXSHW9, ALXSHW10 As Double
         Dim ALYSHW, ALYSHW2, ALYSHW3, ALYSHW4, ALYSHW5, ALYSHW6, ALYSHW7, ALYSHW8, ALYSHW9, ALYSHW10 As Double
-        Dim ALZ1, ALZ2, ALZ3, ALZ4, ALZ5, ALZ6, ALZ7 As Double
-        Dim VLLATGRAUS, PHI, LONGRAUS, DLGRAUS, DLRADIANOS As Double
+        Dim PHI As Double
         Dim PHICONF1, SIGMA, PHICONF, TANPHI, TANPHICONF, XI1, ETA1, XI, ETA As Double
         Dim EDIST, NDIST, UTMN, UTME As Double
         Dim VLGMS As String
@@ -400,14 +399,9 @@ Partial Public Class FormCONVUTMGEO
         VLLAT1 = (Abs(VLLAT) + ((VLLAM / 60) + (VLLAS / 3600))) * VLSINAL_LAT ' latitude em graus decimais
         VLLON = (Abs(VLLOG) + ((VLLOM / 60) + (VLLOS / 3600))) * VLSINAL_LON ' longitude em graus decimais
 
-        LATDEC = VLLAT1
-        LONGDEC = VLLON
-        VLLATABS = Abs(LATDEC)
-        VLLONABS = Abs(LONGDEC)
-        LAT = VLLATABS * VLSINAL_LAT
+        VLLATABS = Abs(VLLAT1)
+        VLLONABS = Abs(VLLON)
         LON = VLLONABS * VLSINAL_LON
-        LAT_S = LAT
-        LON_W = VLLONABS
 
         ' calculo do fuso e do meridiano central
         If LON < 0 Then
@@ -419,13 +413,11 @@ Partial Public Class FormCONVUTMGEO
             ZONE = CInt(Fix(Abs(LON / 6) + 31))
         End If
         MER_CENTRAL = 6 * ZONE - 183
-        CM = MER_CENTRAL
-        CMR = CM
         ' Only the size of the offset goes into the series. The side of the meridian comes back
         ' through SINALX when UTME is formed.
-        DL = Abs(LON - CMR)
+        DL = Abs(LON - MER_CENTRAL)
         DLRAD = DL * PI / 180
-        If LON > CMR Then
+        If LON > MER_CENTRAL Then
             SINALX = 1
         Else
             SINALX = -1
@@ -457,19 +449,15 @@ Partial Public Class FormCONVUTMGEO
         SEMIEIXOA = ARADIUS
         SEMIEIXOB = ARECFLAT
         AFLAT = (SEMIEIXOA - SEMIEIXOB) / SEMIEIXOA
-        AFLAT2 = AFLAT
-        AINVFLAT = 1 / AFLAT2
+        AINVFLAT = 1 / AFLAT
         ARMEDIO = (SEMIEIXOA * SEMIEIXOB) ^ 0.5
         aCENTFACT = 0.9996
         AECCEN = Sqrt(1 - (SEMIEIXOB / SEMIEIXOA) ^ 2)
-        ALXY = (SEMIEIXOA - SEMIEIXOB) / (SEMIEIXOA + SEMIEIXOB)
-        AN = ALXY
+        AN = (SEMIEIXOA - SEMIEIXOB) / (SEMIEIXOA + SEMIEIXOB)
         ASC = SEMIEIXOA / (1 + AN) * (1 + 1 / 4 * AN ^ 2 + 1 / 64 * AN ^ 4 + 1 / 256 * AN ^ 6 + 25 / 16384 * AN ^ 8 + 49 / 65536 * AN ^ 10)
-        CAFACT = aCENTFACT
-        ASC2 = ASC
 
         ' Krüger series coefficients in powers of the third flattening n, taking ξ', η' to ξ, η.
-        ' Only the first seven, copied into ALZ1..ALZ7, enter the sums below.
+        ' Only the first seven enter the sums below.
         ALXSHW = 1 / 2 * AN - 2 / 3 * AN ^ 2 + 5 / 16 * AN ^ 3 + 41 / 180 * AN ^ 4 - 127 / 288 * AN ^ 5 + 7891 / 37800 * AN ^ 6 + 72161 / 387072 * AN ^ 7 - 18975107 / 50803200 * AN ^ 8 + 60193001 / 290304000 * AN ^ 9 + 134592031 / 1026432000 * AN ^ 10
         ALXSHW2 = 0.2708333333333333 * AN ^ 2 - 0.6 * AN ^ 3 + 0.38680555555555557 * AN ^ 4 + 0.44603174603174606 * AN ^ 5 - 1.0248393063822752 * AN ^ 6 + 0.4780902777777778 * AN ^ 7 + 0.8497063021292622 * AN ^ 8 - 1.5144777515804302 * AN ^ 9 + 0.529147493753463 * AN ^ 10
         ALXSHW3 = 0.25416666666666665 * AN ^ 3 - 0.7357142857142858 * AN ^ 4 + 0.5603050595238095 * AN ^ 5 + 0.9237378747795415 * AN ^ 6 - 2.311452098489859 * AN ^ 7 + 0.9981064489137406 * AN ^ 8 + 2.96160312152402 * AN ^ 9 - 5.048584790534795 * AN ^ 10
@@ -478,13 +466,6 @@ Partial Public Class FormCONVUTMGEO
         ALXSHW6 = 0.6650675310896665 * AN ^ 6 - 2.9586039924581593 * AN ^ 7 + 3.01475845168321 * AN ^ 8 + 9.05857555985681 * AN ^ 9 - 27.768859106101516 * AN ^ 10
         ALXSHW7 = 1.100069482745264 * AN ^ 7 - 5.3829705849063485 * AN ^ 8 + 5.940011659541811 * AN ^ 9 + 19.78528970152639 * AN ^ 10
         ALXSHW8 = 1.9151617577185567 * AN ^ 8 - 10.187966742787667 * AN ^ 9 + 12.146370440639403 * AN ^ 10
-        ALZ1 = ALXSHW
-        ALZ2 = ALXSHW2
-        ALZ3 = ALXSHW3
-        ALZ4 = ALXSHW4
-        ALZ5 = ALXSHW5
-        ALZ6 = ALXSHW6
-        ALZ7 = ALXSHW7
         ALXSHW9 = 3.468948309568494 * AN ^ 9 - 19.886230919705614 * AN ^ 10
         ALXSHW10 = 6.4848817834339805 * AN ^ 10
 
@@ -501,11 +482,7 @@ Partial Public Class FormCONVUTMGEO
 
         ' The series runs on the absolute latitude. The hemisphere is applied only when UTMN is
         ' formed.
-        VLLATGRAUS = VLLATABS
-        PHI = VLLATGRAUS * PI / 180
-        LONGRAUS = LON_W
-        DLGRAUS = DL
-        DLRADIANOS = DLGRAUS * PI / 180
+        PHI = VLLATABS * PI / 180
 
         ' latitude conforme
         PHICONF1 = Atan(Sinh(ASinH(Tan(PHI)) - AECCEN * ATanH(AECCEN * Sin(PHI))))
@@ -516,15 +493,15 @@ Partial Public Class FormCONVUTMGEO
         TANPHICONF = Tan(PHICONF)
         ' Spherical transverse Mercator before the Krüger correction: ξ' = atan(τ'/cos Δλ), η' =
         ' asinh(sin Δλ / √(τ'² + cos² Δλ)).
-        XI1 = Atan(TANPHICONF / Cos(DLRADIANOS))
-        ETA1 = ASinH(Sin(DLRADIANOS) / Sqrt(TANPHICONF * TANPHICONF + Cos(DLRADIANOS) ^ 2))
-        XI = XI1 + ALZ1 * Sin(2 * XI1) * Cosh(2 * ETA1) + ALZ2 * Sin(4 * XI1) * Cosh(4 * ETA1) + ALZ3 * Sin(6 * XI1) * Cosh(6 * ETA1) + ALZ4 * Sin(8 * XI1) * Cosh(8 * ETA1) + ALZ5 * Sin(10 * XI1) * Cosh(10 * ETA1) + ALZ6 * Sin(12 * XI1) * Cosh(12 * ETA1) + ALZ7 * Sin(14 * XI1) * Cosh(14 * ETA1)
-        ETA = ETA1 + ALZ1 * Cos(2 * XI1) * Sinh(2 * ETA1) + ALZ2 * Cos(4 * XI1) * Sinh(4 * ETA1) + ALZ3 * Cos(6 * XI1) * Sinh(6 * ETA1) + ALZ4 * Cos(8 * XI1) * Sinh(8 * ETA1) + ALZ5 * Cos(10 * XI1) * Sinh(10 * ETA1) + ALZ6 * Cos(12 * XI1) * Sinh(12 * ETA1) + ALZ7 * Cos(14 * XI1) * Sinh(14 * ETA1)
+        XI1 = Atan(TANPHICONF / Cos(DLRAD))
+        ETA1 = ASinH(Sin(DLRAD) / Sqrt(TANPHICONF * TANPHICONF + Cos(DLRAD) ^ 2))
+        XI = XI1 + ALXSHW * Sin(2 * XI1) * Cosh(2 * ETA1) + ALXSHW2 * Sin(4 * XI1) * Cosh(4 * ETA1) + ALXSHW3 * Sin(6 * XI1) * Cosh(6 * ETA1) + ALXSHW4 * Sin(8 * XI1) * Cosh(8 * ETA1) + ALXSHW5 * Sin(10 * XI1) * Cosh(10 * ETA1) + ALXSHW6 * Sin(12 * XI1) * Cosh(12 * ETA1) + ALXSHW7 * Sin(14 * XI1) * Cosh(14 * ETA1)
+        ETA = ETA1 + ALXSHW * Cos(2 * XI1) * Sinh(2 * ETA1) + ALXSHW2 * Cos(4 * XI1) * Sinh(4 * ETA1) + ALXSHW3 * Cos(6 * XI1) * Sinh(6 * ETA1) + ALXSHW4 * Cos(8 * XI1) * Sinh(8 * ETA1) + ALXSHW5 * Cos(10 * XI1) * Sinh(10 * ETA1) + ALXSHW6 * Cos(12 * XI1) * Sinh(12 * ETA1) + ALXSHW7 * Cos(14 * XI1) * Sinh(14 * ETA1)
 
         ' Scales to metres with k0·A. With A ≈ 6367449.146 m (WGS-84), η = 0.015711 gives about
         ' 100000 m, so UTME ≈ 600000.
-        EDIST = CAFACT * ASC2 * ETA
-        NDIST = CAFACT * ASC2 * XI
+        EDIST = aCENTFACT * ASC * ETA
+        NDIST = aCENTFACT * ASC * XI
         If VLSINAL_LAT = 1 Then
             UTMN = NDIST
         Else
