@@ -565,8 +565,8 @@ Partial Public Class FormCONVUTMGEO
         Dim VLLAT, VLLON, LATDEC, LONDEC As Double
         Dim SINALLAT, LATABS, LATG, LATMS, LATM, LATS As Double
         Dim SINALLON, LONABS, LONG_G, LONMS, LONM, LONS As Double
-        Dim KP, KS, NH37, NMC37 As Integer
-        Dim XE, VL37 As Double
+        Dim MC, KS As Integer
+        Dim VLFATORESCALA, VLCONVERGENCIA As Double
 
         '****** LATITUDE
         ' calcula lat/long gms
@@ -646,20 +646,18 @@ Partial Public Class FormCONVUTMGEO
         LONDEC = (LONG_G + LONM / 60 + LONS / 3600) * SINALLON
 
         ' meridiano central
-        KP = Int(LONDEC / 6) * 6 + 3
-        KS = Fix(KP / 6) + 31
-        NH37 = KP
-        NMC37 = Fix(NH37 / 6) + 31
+        MC = Int(LONDEC / 6) * 6 + 3
+        KS = Fix(MC / 6) + 31
 
         ' fator de escala
-        XE = 0.9996 / Sqrt(1 - (Cos(RADIANOS(LATDEC)) * Sin(RADIANOS(LONDEC - NH37))) ^ 2)
+        VLFATORESCALA = 0.9996 / Sqrt(1 - (Cos(RADIANOS(LATDEC)) * Sin(RADIANOS(LONDEC - MC))) ^ 2)
 
         ' convergencia meridiana
-        VL37 = (LONDEC - NH37) * Sin(RADIANOS(LATDEC))
+        VLCONVERGENCIA = (LONDEC - MC) * Sin(RADIANOS(LATDEC))
 
         '**** convergencia meridiana
 
-        If VL37 < 0 Then
+        If VLCONVERGENCIA < 0 Then
             ' The sign is kept apart because the degree, minute and second parts below are built
             ' with Abs. For |γ| under 1° the degree part is 0 and would carry no sign.
             VA_A = "-"
@@ -667,7 +665,7 @@ Partial Public Class FormCONVUTMGEO
             VA_A = "+"
         End If
 
-        VL_DEC = VL37
+        VL_DEC = VLCONVERGENCIA
         VL_GMS_GRAU = Abs(Fix(VL_DEC))
         VL_GMS_MIN = Abs(Fix((VL_DEC - Fix(VL_DEC)) * 60))
         VL_GMS_SEG = Format(Abs(((VL_DEC - Fix(VL_DEC)) * 60 - Fix((VL_DEC - Fix(VL_DEC)) * 60)) * 60), "00.000")
@@ -678,7 +676,7 @@ Partial Public Class FormCONVUTMGEO
 
         '**** fator de escala
 
-        VVFE = Format(XE, "#0.00000000")
+        VVFE = Format(VLFATORESCALA, "#0.00000000")
         RTCONV.Text = RTCONV.Text & "Fator de Escala K = " & VVFE & vbCrLf
 
     End Sub
