@@ -919,8 +919,7 @@ Partial Public Class FormCONVUTMGEO
     End Function
 
     ''' <summary>
-    ''' Uses ln((1+v)/(1−v))/2, which gives 0 at v = 0, so a latitude or northing of exactly 0 converts.
-    ''' |v| must stay below 1.
+    ''' Inverse hyperbolic tangent, ln((1+v)/(1−v))/2. |v| must stay below 1.
     ''' </summary>
     Function ATanH(ByVal value As Double) As Double
         ATanH = (Math.Log((1 + value) / (1 - value))) / 2
